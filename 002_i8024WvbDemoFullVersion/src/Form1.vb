@@ -66,7 +66,7 @@ Partial Public Class Form1
     Private Sub trackBar1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles trackBar1.ValueChanged
         hvolt = Convert.ToInt16(trackBar1.Value)
         ' Maps the signed code range onto −10 to 10 V, so −32768 gives −10 V and 32767 gives 10 V.
-        ' Code 0 is not exactly 0 V: 32768 × 20 / 65535 − 10 ≈ 0.0003 V.
+        ' Code 0 is not exactly 0 V: 32768 × 20 / 65535 − 10 ≈ 0.0002 V.
         fvolt = (Convert.ToSingle(hvolt) + 32768.0F) * 20.0F / 65535.0F - 10.0F
         tbVoltFloat.Text = fvolt.ToString("0.0000")
         tbVoltHex.Text = hvolt.ToString("X4")
@@ -134,7 +134,7 @@ Partial Public Class Form1
     End Sub
     Private Sub trackBar2_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles trackBar2.ValueChanged
         hcurr = Convert.ToInt16(trackBar2.Value)
-        ' Maps codes 0 to 32767 onto 0 to 20 mA, so 16384 gives about 10.0006 mA.
+        ' Maps codes 0 to 32767 onto 0 to 20 mA, so 16384 gives about 10.0003 mA.
         fcurr = Convert.ToSingle(hcurr) * 20 / 32767
         tbCurrFloat.Text = fcurr.ToString("0.0000")
         tbCurrHex.Text = hcurr.ToString("X4")

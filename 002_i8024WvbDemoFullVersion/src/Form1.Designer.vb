@@ -165,7 +165,7 @@ Partial Public Class Form1
         Me.label4.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Regular)
         Me.label4.Location = New System.Drawing.Point(174, 157)
         Me.label4.Name = "label4"
-        Me.label4.Size = New System.Drawing.Size(57, 18)
+        Me.label4.Size = New System.Drawing.Size(57, 19)
         Me.label4.Text = "on slot "
         '
         'label1
@@ -197,7 +197,7 @@ Partial Public Class Form1
         Me.lbVolt.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Regular)
         Me.lbVolt.Location = New System.Drawing.Point(143, 15)
         Me.lbVolt.Name = "lbVolt"
-        Me.lbVolt.Size = New System.Drawing.Size(12, 18)
+        Me.lbVolt.Size = New System.Drawing.Size(12, 19)
         Me.lbVolt.Text = "."
         '
         'label6
@@ -205,7 +205,7 @@ Partial Public Class Form1
         Me.label6.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Regular)
         Me.label6.Location = New System.Drawing.Point(6, 15)
         Me.label6.Name = "label6"
-        Me.label6.Size = New System.Drawing.Size(140, 18)
+        Me.label6.Size = New System.Drawing.Size(140, 19)
         Me.label6.Text = "I-8024W is on slot  "
         '
         'button3
@@ -249,7 +249,7 @@ Partial Public Class Form1
         Me.label5.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Regular)
         Me.label5.Location = New System.Drawing.Point(6, 47)
         Me.label5.Name = "label5"
-        Me.label5.Size = New System.Drawing.Size(65, 18)
+        Me.label5.Size = New System.Drawing.Size(65, 19)
         Me.label5.Text = "Channel"
         '
         'cbbChannel
@@ -297,7 +297,7 @@ Partial Public Class Form1
         Me.lbCurr.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Regular)
         Me.lbCurr.Location = New System.Drawing.Point(143, 15)
         Me.lbCurr.Name = "lbCurr"
-        Me.lbCurr.Size = New System.Drawing.Size(12, 18)
+        Me.lbCurr.Size = New System.Drawing.Size(12, 19)
         Me.lbCurr.Text = "."
         '
         'label8
@@ -305,7 +305,7 @@ Partial Public Class Form1
         Me.label8.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Regular)
         Me.label8.Location = New System.Drawing.Point(6, 15)
         Me.label8.Name = "label8"
-        Me.label8.Size = New System.Drawing.Size(140, 18)
+        Me.label8.Size = New System.Drawing.Size(140, 19)
         Me.label8.Text = "I-8024W is on slot  "
         '
         'button4
@@ -349,7 +349,7 @@ Partial Public Class Form1
         Me.label9.Font = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Regular)
         Me.label9.Location = New System.Drawing.Point(6, 47)
         Me.label9.Name = "label9"
-        Me.label9.Size = New System.Drawing.Size(65, 18)
+        Me.label9.Size = New System.Drawing.Size(65, 19)
         Me.label9.Text = "Channel"
         '
         'cbbChannel_curr

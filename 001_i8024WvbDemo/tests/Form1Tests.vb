@@ -1,6 +1,3 @@
-Imports i8024W_vbDemo.XPAC_IO
-Imports DemoForm = i8024W_vbDemo.i8024W_vbDemo.Form1
-
 ' Drives the demo's Form1 against the driver stand-in in stubs/, which keeps its state for the
 ' whole run: each test writes a slot and channel of its own.
 Public Class Form1Tests
@@ -9,15 +6,15 @@ Public Class Form1Tests
         Return CType(form.Controls.Find(name, True)(0), T)
     End Function
 
-    Private Shared Function ShowForm() As DemoForm
-        Dim form As New DemoForm()
+    Private Shared Function ShowForm() As Form1
+        Dim form As New Form1()
         form.Show()
         Return form
     End Function
 
     <Fact>
     Public Sub StartChoosesSlot1Channel0()
-        Using form As DemoForm = ShowForm()
+        Using form As Form1 = ShowForm()
             Assert.Equal(0, Find(Of ComboBox)(form, "cbbSlot").SelectedIndex)
             Assert.Equal(0, Find(Of ComboBox)(form, "cbbChannel").SelectedIndex)
         End Using
@@ -25,7 +22,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub ChosenSlotAndChannelGetTheVoltage()
-        Using form As DemoForm = ShowForm()
+        Using form As Form1 = ShowForm()
             Find(Of ComboBox)(form, "cbbSlot").SelectedIndex = 3
             Find(Of ComboBox)(form, "cbbChannel").SelectedIndex = 2
             Find(Of TextBox)(form, "textBox1").Text = "-2.5"
@@ -36,7 +33,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub VoltageOutShowsTheParsedValue()
-        Using form As DemoForm = ShowForm()
+        Using form As Form1 = ShowForm()
             Find(Of ComboBox)(form, "cbbSlot").SelectedIndex = 4
             Dim box As TextBox = Find(Of TextBox)(form, "textBox1")
             box.Text = "07.50"
@@ -48,7 +45,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub EmptyTextThrowsAndSendsNothing()
-        Using form As DemoForm = ShowForm()
+        Using form As Form1 = ShowForm()
             Find(Of ComboBox)(form, "cbbSlot").SelectedIndex = 5
             Find(Of Button)(form, "Button1").PerformClick()
             Find(Of TextBox)(form, "textBox1").Text = ""

@@ -1,7 +1,3 @@
-Imports System.Reflection
-Imports i8024W_vbDemo_FullVersion.XPAC_IO
-Imports DemoForm = i8024W_vbDemo_FullVersion.Form1
-
 ' Drives the full demo's Form1 against the driver stand-in in stubs/, which keeps its state for
 ' the whole run: each test writes a slot and channel of its own.
 Public Class Form1Tests
@@ -10,8 +6,8 @@ Public Class Form1Tests
         Return CType(form.Controls.Find(name, True)(0), T)
     End Function
 
-    Private Shared Function ShowForm() As DemoForm
-        Dim form As New DemoForm()
+    Private Shared Function ShowForm() As Form1
+        Dim form As New Form1()
         form.Show()
         Return form
     End Function
@@ -49,7 +45,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub StartListsLibraryVersionAndDate()
-        Using form As DemoForm = ShowForm()
+        Using form As Form1 = ShowForm()
             Dim items As ListView.ListViewItemCollection = Find(Of ListView)(form, "listView1").Items
             Assert.Equal(i8024W.GetLibraryVersion(), items(0).SubItems(1).Text)
             Assert.Matches("^[0-9A-F]+$", items(0).SubItems(1).Text)
@@ -60,7 +56,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub InitializeShowsSlotOnVoltageAndCurrentTabs()
-        Using form As DemoForm = ShowForm()
+        Using form As Form1 = ShowForm()
             Initialize(form, 3, 0)
             Assert.Equal("3", Find(Of Label)(form, "lbVolt").Text)
             Assert.Equal("3", Find(Of Label)(form, "lbCurr").Text)
@@ -72,7 +68,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub VoltageSliderAndBoxesStayInStep()
-        Using form As DemoForm = ShowForm()
+        Using form As Form1 = ShowForm()
             Dim slider As TrackBar = Find(Of TrackBar)(form, "trackBar1")
             slider.Value = 16383
             Assert.Equal("4.9999", Find(Of TextBox)(form, "tbVoltFloat").Text)
@@ -88,7 +84,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub VoltageBoxesClampAtBothEnds()
-        Using form As DemoForm = ShowForm()
+        Using form As Form1 = ShowForm()
             Dim slider As TrackBar = Find(Of TrackBar)(form, "trackBar1")
             Enter(form, "tbVoltFloat", "12")
             Assert.Equal("10.0000", Find(Of TextBox)(form, "tbVoltFloat").Text)
@@ -104,7 +100,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub VoltageOutSendsValueAndCode()
-        Using form As DemoForm = ShowForm()
+        Using form As Form1 = ShowForm()
             Initialize(form, 4, 1)
             Enter(form, "tbVoltFloat", "-7.5")
             Click(form, 1, "button2")
@@ -117,7 +113,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub OutBeforeInitializeWarnsAndSendsNothing()
-        Using form As DemoForm = ShowForm()
+        Using form As Form1 = ShowForm()
             Find(Of ComboBox)(form, "cbbSlot").SelectedIndex = 6
             Enter(form, "tbVoltFloat", "5")
             Dim warning As String = "Error! I-8024W on slot 7 is not initialized!"
@@ -131,7 +127,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub CurrentSliderAndBoxesStayInStep()
-        Using form As DemoForm = ShowForm()
+        Using form As Form1 = ShowForm()
             Dim slider As TrackBar = Find(Of TrackBar)(form, "trackBar2")
             slider.Value = 16384
             Assert.Equal("10.0003", Find(Of TextBox)(form, "tbCurrFloat").Text)
@@ -147,7 +143,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub CurrentBoxesClampAtBothEnds()
-        Using form As DemoForm = ShowForm()
+        Using form As Form1 = ShowForm()
             Dim slider As TrackBar = Find(Of TrackBar)(form, "trackBar2")
             Enter(form, "tbCurrFloat", "25")
             Assert.Equal(32767, slider.Value)
@@ -163,7 +159,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub CurrentOutSendsValueAndCode()
-        Using form As DemoForm = ShowForm()
+        Using form As Form1 = ShowForm()
             Initialize(form, 5, 2)
             Enter(form, "tbCurrFloat", "12.5")
             Click(form, 2, "button5")
@@ -176,7 +172,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub ChannelIsSharedBetweenTabs()
-        Using form As DemoForm = ShowForm()
+        Using form As Form1 = ShowForm()
             Initialize(form, 6, 0)
             Find(Of ComboBox)(form, "cbbChannel").SelectedIndex = 3
             Assert.Equal(3, Find(Of ComboBox)(form, "cbbChannel_curr").SelectedIndex)

@@ -14,7 +14,7 @@ static float milliamps(int code) { return code * 20.0f / 32767.0f; }
 
 short pac_i8024W_Initial(int slot)
 {
-    if (slot < 1 || slot > 7) return -1;
+    if (!valid(slot, 0)) return -1;
     printf("slot %d: initial\n", slot);
     fflush(stdout);
     return 0;
@@ -45,8 +45,7 @@ void pac_i8024W_CurrentOut_Hex(int slot, int channel, int hData)
 
 void pac_i8024W_CurrentOut(int slot, int channel, float fData)
 {
-    long code = lrintf(fData / 20.0f * 32767.0f);
-    pac_i8024W_CurrentOut_Hex(slot, channel, code < 0 ? 0 : code > 32767 ? 32767 : code);
+    pac_i8024W_CurrentOut_Hex(slot, channel, (int)lrintf(fData / 20.0f * 32767.0f));
 }
 
 int pac_i8024W_ReadVoltageHex(int slot, int channel) { return valid(slot, channel) ? voltage[slot - 1][channel] : 0; }

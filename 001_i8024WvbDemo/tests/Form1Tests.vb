@@ -44,12 +44,12 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub EmptyTextThrowsAndSendsNothing()
+    Public Sub EmptyTextSendsNothing()
         Using form As Form1 = ShowForm()
             Find(Of ComboBox)(form, "cbbSlot").SelectedIndex = 5
             Find(Of Button)(form, "Button1").PerformClick()
             Find(Of TextBox)(form, "textBox1").Text = ""
-            Assert.Throws(Of FormatException)(Sub() Find(Of Button)(form, "Button1").PerformClick())
+            Find(Of Button)(form, "Button1").PerformClick()
             Assert.Equal(5.0F, i8024W.ReadVoltage(6, 0), 3)
         End Using
     End Sub

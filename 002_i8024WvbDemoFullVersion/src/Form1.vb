@@ -75,8 +75,9 @@ Partial Public Class Form1
     ' =========================================================
 
     Private Sub tbVoltFloat_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbVoltFloat.LostFocus
-        ' Empty or non-numeric text makes Parse throw.
-        Dim volt As Single = Single.Parse(tbVoltFloat.Text)
+        ' Empty or non-numeric text keeps the last value.
+        Dim volt As Single
+        If Not Single.TryParse(tbVoltFloat.Text, volt) Then volt = fvolt
         If volt > 10 Then
             fvolt = 10
         ElseIf volt < -10 Then
@@ -94,7 +95,8 @@ Partial Public Class Form1
         tbVoltFloat.Text = fvolt.ToString("0.0000")
     End Sub
     Private Sub tbVoltHex_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbVoltHex.LostFocus
-        Dim volt As Integer = Int32.Parse(tbVoltHex.Text, System.Globalization.NumberStyles.HexNumber)
+        Dim volt As Integer
+        If Not Int32.TryParse(tbVoltHex.Text, System.Globalization.NumberStyles.HexNumber, Nothing, volt) Then volt = hvolt
         ' Hex input from 8000 to FFFF is read as two's complement, so "FFFF" becomes −1. Anything
         ' above FFFF is clamped to 32767.
         If volt > 32767 AndAlso volt <= 65535 Then volt = volt - 65536
@@ -143,7 +145,8 @@ Partial Public Class Form1
     ' =========================================================
 
     Private Sub tbCurrFloat_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbCurrFloat.LostFocus
-        Dim curr As Single = Single.Parse(tbCurrFloat.Text)
+        Dim curr As Single
+        If Not Single.TryParse(tbCurrFloat.Text, curr) Then curr = fcurr
         If curr > 20 Then
             fcurr = 20
         ElseIf curr < 0 Then
@@ -158,7 +161,8 @@ Partial Public Class Form1
         tbCurrFloat.Text = fcurr.ToString("0.0000")
     End Sub
     Private Sub tbCurrHex_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbCurrHex.LostFocus
-        Dim curr As Integer = Int32.Parse(tbCurrHex.Text, System.Globalization.NumberStyles.HexNumber)
+        Dim curr As Integer
+        If Not Int32.TryParse(tbCurrHex.Text, System.Globalization.NumberStyles.HexNumber, Nothing, curr) Then curr = hcurr
         ' Current codes are unsigned, so hex above 7FFF is clamped to 32767 instead of being
         ' wrapped to a negative value.
         If curr > 32767 Then

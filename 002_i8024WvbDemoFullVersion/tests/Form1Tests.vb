@@ -79,6 +79,11 @@ Public Class Form1Tests
             Enter(form, "tbVoltHex", "FFFF")
             Assert.Equal(-1, slider.Value)
             Assert.Equal("-0.0002", Find(Of TextBox)(form, "tbVoltFloat").Text)
+            Enter(form, "tbVoltFloat", "")
+            Assert.Equal("-0.0002", Find(Of TextBox)(form, "tbVoltFloat").Text)
+            Enter(form, "tbVoltHex", "")
+            Assert.Equal(-1, slider.Value)
+            Assert.Equal("FFFF", Find(Of TextBox)(form, "tbVoltHex").Text)
         End Using
     End Sub
 
@@ -138,6 +143,11 @@ Public Class Form1Tests
             Enter(form, "tbCurrHex", "7FFF")
             Assert.Equal(32767, slider.Value)
             Assert.Equal("20.0000", Find(Of TextBox)(form, "tbCurrFloat").Text)
+            Enter(form, "tbCurrFloat", "")
+            Assert.Equal("20.0000", Find(Of TextBox)(form, "tbCurrFloat").Text)
+            Enter(form, "tbCurrHex", "")
+            Assert.Equal(32767, slider.Value)
+            Assert.Equal("7FFF", Find(Of TextBox)(form, "tbCurrHex").Text)
         End Using
     End Sub
 

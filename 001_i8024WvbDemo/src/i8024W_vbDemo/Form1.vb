@@ -34,8 +34,8 @@ Public Class Form1
         ' Slots are 1-based and channels 0-based.
         slot = cbbSlot.SelectedIndex + 1
         channel = cbbChannel.SelectedIndex
-        ' Empty or non-numeric text throws FormatException here, so nothing is sent.
-        fValue = Single.Parse(textBox1.Text)
+        ' Empty or non-numeric text is not a value, so nothing is sent.
+        If Not Single.TryParse(textBox1.Text, fValue) Then Return
         textBox1.Text = fValue.ToString()
 
         i8024W.VoltageOut(slot, channel, fValue)

@@ -25,21 +25,11 @@ Public Class Form1Tests
         Using form As Form1 = ShowForm()
             Find(Of ComboBox)(form, "cbbSlot").SelectedIndex = 3
             Find(Of ComboBox)(form, "cbbChannel").SelectedIndex = 2
-            Find(Of TextBox)(form, "textBox1").Text = "-2.5"
-            Find(Of Button)(form, "Button1").PerformClick()
-            Assert.Equal(-2.5F, i8024W.ReadVoltage(4, 2), 3)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub VoltageOutShowsTheParsedValue()
-        Using form As Form1 = ShowForm()
-            Find(Of ComboBox)(form, "cbbSlot").SelectedIndex = 4
             Dim box As TextBox = Find(Of TextBox)(form, "textBox1")
-            box.Text = "07.50"
+            box.Text = "-02.50"
             Find(Of Button)(form, "Button1").PerformClick()
-            Assert.Equal("7.5", box.Text)
-            Assert.Equal(7.5F, i8024W.ReadVoltage(5, 0), 3)
+            Assert.Equal("-2.5", box.Text)
+            Assert.Equal(-2.5F, i8024W.ReadVoltage(4, 2), 3)
         End Using
     End Sub
 

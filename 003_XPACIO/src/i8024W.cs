@@ -51,7 +51,7 @@ namespace XPAC_IO
         /// The raw version and date exports are kept private so that callers only see the
         /// string-returning wrappers below.
         /// </summary>
-        private class LANNOTRA_i8024W
+        private class pac_i8024W
         {
             //----------------------------------------------//
             //---------------Drvier Version-----------------//
@@ -72,7 +72,7 @@ namespace XPAC_IO
         {
             // The short is formatted as uppercase hex with no leading zeros, so 0x0102 gives
             // "102". A negative value shows as four digits, so -1 gives "FFFF".
-            return LANNOTRA_i8024W._GetLibVersion().ToString("X");
+            return pac_i8024W._GetLibVersion().ToString("X");
         }
 
         /// <summary>
@@ -84,7 +84,7 @@ namespace XPAC_IO
             // The native call receives only the array and no length, so these 64 bytes are all the
             // room the driver gets for the date text.
             byte[] tmpBuf = new byte[64];
-            LANNOTRA_i8024W._GetLibDate(tmpBuf);
+            pac_i8024W._GetLibDate(tmpBuf);
             Encoding ascii = Encoding.ASCII;
             // All 64 bytes are decoded, not just up to the first zero byte. Any unused tail
             // therefore stays in the result as '\0' characters, and bytes above 0x7F become '?'.

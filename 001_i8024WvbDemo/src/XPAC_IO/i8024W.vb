@@ -50,7 +50,7 @@ Public Class i8024W
     ' Get Library Version.
     Public Shared Function GetLibraryVersion() As [String]
         ' Formats as uppercase hex without padding, so a version of 261 (0x105) returns "105".
-        Return LANNOTRA_i8024W._GetLibVersion().ToString("X")
+        Return pac_i8024W._GetLibVersion().ToString("X")
     End Function
 
     ' Get Library Date.
@@ -60,7 +60,7 @@ Public Class i8024W
         ' No length is passed, so this 64-byte buffer (upper bound 63) must hold whatever the
         ' library writes.
         Dim byLibDate As [Byte]() = New [Byte](63) {}
-        LANNOTRA_i8024W._GetLibDate(byLibDate)
+        pac_i8024W._GetLibDate(byLibDate)
         textEncoding = Encoding.ASCII
         ' ASCII gives one char per byte, so the string is always 64 chars; unused zero bytes stay
         ' as NUL chars and are not trimmed.
@@ -70,7 +70,7 @@ Public Class i8024W
     End Function
 
     ' DLL Export Function                      
-    Private Class LANNOTRA_i8024W
+    Private Class pac_i8024W
         ''' <summary>
         ''' Raw exports stay private; callers use the String-returning wrappers above.
         ''' </summary>

@@ -71,7 +71,7 @@ Public Shared Function ReadCurrentHex(ByVal slot As Integer, ByVal channel As In
 
     Public Shared Function GetLibraryVersion() As String
         ' Get Library Version
-        Dim v As Short = LANNOTRA_i8024W._GetLibVersion
+        Dim v As Short = pac_i8024W._GetLibVersion
         ' Hex without padding: a value of &H0105 returns "105".
         Return v.ToString("X")
     End Function
@@ -79,7 +79,7 @@ Public Shared Function ReadCurrentHex(ByVal slot As Integer, ByVal channel As In
     Public Shared Function GetLibraryDate() As String
         ' Get Library Date
         Dim myDate(63) As Byte
-        LANNOTRA_i8024W._GetLibDate(myDate)
+        pac_i8024W._GetLibDate(myDate)
 
         Dim myEncoder As System.Text.Encoding
         myEncoder = System.Text.Encoding.ASCII
@@ -98,7 +98,7 @@ Public Shared Function ReadCurrentHex(ByVal slot As Integer, ByVal channel As In
     ''' <summary>
     ''' Private, so the version entry points are reached only through the two public wrappers.
     ''' </summary>
-    Private Class LANNOTRA_i8024W
+    Private Class pac_i8024W
 
 #Region "Declare Functions of Library Version"
 

@@ -90,8 +90,7 @@ namespace XPAC_IO
             // therefore stays in the result as '\0' characters, and bytes above 0x7F become '?'.
             char[] ascii_chars = new char[ascii.GetCharCount(tmpBuf, 0, tmpBuf.Length)];
             ascii.GetChars(tmpBuf, 0, tmpBuf.Length, ascii_chars, 0);
-            String converted_string = new String(ascii_chars);
-            return converted_string;
+            return new String(ascii_chars);
         }
     }
 }

@@ -71,9 +71,8 @@ Public Shared Function ReadCurrentHex(ByVal slot As Integer, ByVal channel As In
 
     Public Shared Function GetLibraryVersion() As String
         ' Get Library Version
-        Dim v As Short = pac_i8024W._GetLibVersion
         ' Hex without padding: a value of &H0105 returns "105".
-        Return v.ToString("X")
+        Return pac_i8024W._GetLibVersion().ToString("X")
     End Function
 
     Public Shared Function GetLibraryDate() As String
